@@ -6,9 +6,9 @@ Public Class NullableBooleanConverter
 	Public Overrides Function ConvertFrom(ByVal context As ITypeDescriptorContext, ByVal culture As System.Globalization.CultureInfo, ByVal value As Object) As Object
 		If TypeOf value Is String Then
 			Dim stringValue As String = CStr(value)
-            ' Only null or empty text means unset; any other text, including "(null)", is passed
+            ' Null, empty or "(null)" text means unset; any other text is passed
             ' to the base Boolean parse.
-            If String.IsNullOrEmpty(stringValue) Then
+            If String.IsNullOrEmpty(stringValue) OrElse stringValue = "(null)" Then
                 Return Nothing
             End If
         End If
